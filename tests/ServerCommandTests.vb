@@ -16,6 +16,15 @@ Public Class ServerCommandTests
         Return table
     End Function
 
+    ' The parameters named after the row's columns take its values.
+    Private Shared Function WithRow(ByVal command As IDbCommand, ByVal row As DataRow) As IDbCommand
+        For Each parameter As IDataParameter In command.Parameters
+            Dim column As String = parameter.ParameterName.TrimStart("@"c)
+            If row.Table.Columns.Contains(column) Then parameter.Value = row(column)
+        Next
+        Return command
+    End Function
+
     Private Shared Function NewAnchor(ByVal provider As LocalDataCache1ServerSyncProvider) As Date
         Run(provider.SelectNewAnchorCommand, CType(provider.Connection, SqlConnection))
         Return CDate(CType(provider.SelectNewAnchorCommand.Parameters("@sync_new_received_anchor"), IDataParameter).Value)
@@ -66,10 +75,7 @@ Public Class ServerCommandTests
             Dim lastAnchor As Date = NewAnchor(provider)
             Threading.Thread.Sleep(20)
             ServerQuery("UPDATE dbo.Employee SET Title = @p0 WHERE EmployeeID = @p1", "Edited on the server", employeeId)
-            Dim update As IDbCommand = adapter.UpdateCommand
-            For Each parameter As IDataParameter In update.Parameters
-                If server.Table.Columns.Contains(parameter.ParameterName.TrimStart("@"c)) Then parameter.Value = server(parameter.ParameterName.TrimStart("@"c))
-            Next
+            Dim update As IDbCommand = WithRow(adapter.UpdateCommand, server)
             Run(update, connection, "@Title", "Edited on the client", "@sync_force_write", False, "@sync_last_received_anchor", lastAnchor)
             Assert.Equal(0, RowCount(update))
             Assert.Equal("Edited on the server", ServerTitle(employeeId))
@@ -92,10 +98,7 @@ Public Class ServerCommandTests
         Using connection As SqlConnection = CType(provider.Connection, SqlConnection)
             connection.Open()
             Dim existing As DataRow = Run(provider.EmployeeSyncAdapter.SelectConflictUpdatedRowsCommand, connection, "@EmployeeID", employeeId).Rows(0)
-            Dim insert As IDbCommand = provider.EmployeeSyncAdapter.InsertCommand
-            For Each parameter As IDataParameter In insert.Parameters
-                If existing.Table.Columns.Contains(parameter.ParameterName.TrimStart("@"c)) Then parameter.Value = existing(parameter.ParameterName.TrimStart("@"c))
-            Next
+            Dim insert As IDbCommand = WithRow(provider.EmployeeSyncAdapter.InsertCommand, existing)
             Dim failure As SqlException = Assert.Throws(Of SqlException)(Function() Run(insert, connection))
             Assert.Contains("UNIQUE constraint failed: Employee.EmployeeID", failure.Message)
         End Using
