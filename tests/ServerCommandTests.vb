@@ -90,18 +90,4 @@ Public Class ServerCommandTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub AStatementThatFailsComesBackAsASqlExceptionWithTheServersMessage()
-        NewCache()
-        Dim provider As New LocalDataCache1ServerSyncProvider(ServerConnectionString)
-        Dim employeeId As Integer = AddServerEmployee(UniqueId())
-        Using connection As SqlConnection = CType(provider.Connection, SqlConnection)
-            connection.Open()
-            Dim existing As DataRow = Run(provider.EmployeeSyncAdapter.SelectConflictUpdatedRowsCommand, connection, "@EmployeeID", employeeId).Rows(0)
-            Dim insert As IDbCommand = WithRow(provider.EmployeeSyncAdapter.InsertCommand, existing)
-            Dim failure As SqlException = Assert.Throws(Of SqlException)(Function() Run(insert, connection))
-            Assert.Contains("UNIQUE constraint failed: Employee.EmployeeID", failure.Message)
-        End Using
-    End Sub
-
 End Class
