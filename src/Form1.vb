@@ -13,6 +13,9 @@ Public Class Form1
         ' last change.
         Me.EmployeeBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.AdventureWorksDataSet)
+        ' The cache gives an added row its EmployeeID on insert; reread the rows so the grid holds
+        ' that id and not the DataSet's temporary one, which a later edit of the row would not find.
+        Me.EmployeeTableAdapter.Fill(Me.AdventureWorksDataSet.Employee)
 
     End Sub
 
@@ -27,6 +30,11 @@ Public Class Form1
 
         Dim stats As SyncStatistics = agent.Synchronize()
 
+        ' Rows with no pending change are taken out and come back from the cache, so rows the sync
+        ' deleted leave the grid.
+        For Each row As DataRow In Me.AdventureWorksDataSet.Employee.Select(Nothing, Nothing, DataViewRowState.Unchanged)
+            Me.AdventureWorksDataSet.Employee.Rows.Remove(row)
+        Next
         ' Reread the refreshed local cache and merge it into the bound table so the grid shows
         ' rows the sync brought down.
         Me.AdventureWorksDataSet.Employee.Merge(Me.EmployeeTableAdapter.GetData())

@@ -13,10 +13,13 @@ Public Class SaveTests
             employees.AddEmployeeRow(added, 2, "adventure-works\added", 1, "Added", #1/2/1970#, "M", "F", #1/2/2000#, True, 2, 2, True, Guid.NewGuid(), #1/2/2000#, #1/2/2000#, #1/2/2000#)
             form.EmployeeBindingNavigatorSaveItem.PerformClick()
             Assert.False(form.AdventureWorksDataSet.HasChanges())
+            ' The added row is saved again, under the id that the cache gave it.
+            employees.Single(Function(r) r.NationalIDNumber = added).Title = "Added, then edited"
+            form.EmployeeBindingNavigatorSaveItem.PerformClick()
         End Using
         Assert.Equal("Edited", LocalEmployee(edited).Title)
         Assert.Null(LocalEmployee(deleted))
-        Assert.Equal("Added", LocalEmployee(added).Title)
+        Assert.Equal("Added, then edited", LocalEmployee(added).Title)
     End Sub
 
     <Fact>

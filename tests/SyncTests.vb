@@ -31,7 +31,10 @@ Public Class SyncTests
         ServerQuery("UPDATE dbo.Employee SET Title = @p0 WHERE EmployeeID = @p1", "Updated on the server", updatedId)
         ServerQuery("DELETE FROM dbo.Employee WHERE EmployeeID = @p0", deletedId)
         AddServerEmployee(inserted)
-        Synchronize()
+        Using form As Form1 = StartForm()
+            form.ToolStripButton1.PerformClick()
+            Assert.Null(form.AdventureWorksDataSet.Employee.FindByEmployeeID(deletedId))
+        End Using
         Assert.Equal("Updated on the server", LocalEmployee(updated).Title)
         Assert.Null(LocalEmployee(deleted))
         Assert.NotNull(LocalEmployee(inserted))
