@@ -49,9 +49,9 @@ Public Class EmployeeSyncAdapter
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@ModifiedDate", System.Data.SqlDbType.DateTime))
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@LastEditDate", System.Data.SqlDbType.DateTime))
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@CreationDate", System.Data.SqlDbType.DateTime))
-        Dim Param_InsertCommand_1 As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
-        Param_InsertCommand_1.Direction = System.Data.ParameterDirection.Output
-        Me.InsertCommand.Parameters.Add(Param_InsertCommand_1)
+        Dim InsertCommand_sync_row_countParam As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
+        InsertCommand_sync_row_countParam.Direction = System.Data.ParameterDirection.Output
+        Me.InsertCommand.Parameters.Add(InsertCommand_sync_row_countParam)
         Me.DeleteCommand = New System.Data.SqlClient.SqlCommand
         ' The delete happens only if the server row is unchanged since the client last received
         ' changes, or when a conflict is being resolved with a forced write. Otherwise no row
@@ -65,9 +65,9 @@ Public Class EmployeeSyncAdapter
         ' others come from the changed row's columns of the same name.
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Dim Param_DeleteCommand_1 As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
-        Param_DeleteCommand_1.Direction = System.Data.ParameterDirection.Output
-        Me.DeleteCommand.Parameters.Add(Param_DeleteCommand_1)
+        Dim DeleteCommand_sync_row_countParam As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
+        DeleteCommand_sync_row_countParam.Direction = System.Data.ParameterDirection.Output
+        Me.DeleteCommand.Parameters.Add(DeleteCommand_sync_row_countParam)
         Me.UpdateCommand = New System.Data.SqlClient.SqlCommand
         ' This uses the same guard as the delete. For example, with a last received anchor of
         ' 10:00 and a server row edited at 10:05, the WHERE clause matches nothing and the upload
@@ -103,9 +103,9 @@ Public Class EmployeeSyncAdapter
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@EmployeeID", System.Data.SqlDbType.Int))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Dim Param_UpdateCommand_1 As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
-        Param_UpdateCommand_1.Direction = System.Data.ParameterDirection.Output
-        Me.UpdateCommand.Parameters.Add(Param_UpdateCommand_1)
+        Dim UpdateCommand_sync_row_countParam As System.Data.SqlClient.SqlParameter = New System.Data.SqlClient.SqlParameter("@sync_row_count", System.Data.SqlDbType.Int)
+        UpdateCommand_sync_row_countParam.Direction = System.Data.ParameterDirection.Output
+        Me.UpdateCommand.Parameters.Add(UpdateCommand_sync_row_countParam)
         Me.SelectConflictDeletedRowsCommand = New System.Data.SqlClient.SqlCommand
         ' Returns the server tombstone for a row the client tried to change, so the conflict can
         ' be reported as a server-side delete.
