@@ -63,8 +63,8 @@ Public Class LocalDataCache1SyncAgent
     
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitializeSyncProviders()
-        Me.RemoteProvider = CType(New LocalDataCache1ServerSyncProvider,Microsoft.Synchronization.SyncProvider)
-        Me.LocalProvider = CType(New LocalDataCache1ClientSyncProvider,Microsoft.Synchronization.SyncProvider)
+        Me.RemoteProvider = New LocalDataCache1ServerSyncProvider
+        Me.LocalProvider = New LocalDataCache1ClientSyncProvider
         
     End Sub
     
